@@ -23,7 +23,8 @@ Namespace Cylaza.Mediware.CAS.Core
             If addScriptTag = True Then
                 Script = "$(document).ready(function() {   " & Script & "});"
             End If
-            ScriptManager.RegisterClientScriptBlock(page, page.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") & Rnd(1500), Script, True)
+            ' The scripts of one full page load share one script block: each ends its statement.
+            ScriptManager.RegisterClientScriptBlock(page, page.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") & Rnd(1500), Script & ";", True)
         End Sub
 
         Public Sub AddToLogFile(ByVal message As String, ByVal ex As Exception, ByVal pageName As String, ByVal userCode As String)
