@@ -12,6 +12,9 @@ Namespace Cylaza.Mediware.CAS.Core
         Friend Function Connect() As SqliteConnection
             Dim cn As New SqliteConnection(ConfigurationManager.ConnectionStrings("Hospital").ConnectionString)
             cn.Open()
+            Using pragma As New SqliteCommand("PRAGMA foreign_keys = ON", cn)
+                pragma.ExecuteNonQuery()
+            End Using
             Return cn
         End Function
 
