@@ -23,6 +23,11 @@ Public Class BusinessTests
         AddOrder(db, "IP1", 7, "", "EXTERNAL", externalCode:=9001)
     End Sub
 
+    <TearDown>
+    Public Sub RemoveDatabase()
+        Directory.Delete(Path.GetDirectoryName(db), True)
+    End Sub
+
     Private Function Codes(ByVal filter As String) As String
         Return String.Join(",", drugs.GetPatDrugGivenDoctorSingleEntry("OP1", "IP1", filter).AsEnumerable().Select(Function(r) r("IT_CODE").ToString()))
     End Function

@@ -109,10 +109,10 @@ Public Class PageTests
         AddOrder(db, ipNo, 1, "IT1", "PARACETAMOL 500MG TAB")
         AddOrder(db, ipNo, 2, "IT2", "ONDANSETRON 4MG INJ", sos:="Y")
         Dim page As Browser = Browser.Nurse(PagePath())
-        Mark(page, "PARACETAMOL 500MG TAB", Shown(Date.Now.AddMinutes(-2)), "txtTestremarks", "after food", "chkOmit", "on")
+        Mark(page, "PARACETAMOL 500MG TAB", Shown(Date.Now.AddMinutes(-2)), "txtTestremarks", "patient's food", "chkOmit", "on")
         Mark(page, "ONDANSETRON 4MG INJ", Shown(Date.Now.AddMinutes(-1)))
         StringAssert.Contains("ShowSuccess();", page.Click("btSave"))
-        Assert.AreEqual("IT1|Y|after food|asha|N001;IT2|N||asha|N001", Scalar(db, "SELECT GROUP_CONCAT(ItCode || '|' || Omit || '|' || GivenRemarks || '|' || " &
+        Assert.AreEqual("IT1|Y|patient's food|asha|N001;IT2|N||asha|N001", Scalar(db, "SELECT GROUP_CONCAT(ItCode || '|' || Omit || '|' || GivenRemarks || '|' || " &
                                                                           "GivenBy || '|' || UserCode, ';') FROM (SELECT * FROM DrugGiven WHERE IpNo = @p0 ORDER BY ItCode)", ipNo))
         CollectionAssert.AreEqual({"Y"}, page.Values(page.Row("PARACETAMOL 500MG TAB") & "rptr_MedMarking$", "hdnItemMedGiven"))
         StringAssert.Contains("'There is no data to save'", page.Click("btSave"))

@@ -60,8 +60,8 @@ Namespace Cylaza.Mediware.CAS.Core
                                        "@p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22, @p23, @p24, @p25)",
                                        { .IpNo, .PdcSlNo, .PdcDrSlno, .MultiDoseSlno, .ItCode, .ExternalMedicineCode, .PtdDate, .PtdGivTime,
                                          .PdnDosage, .PdcDosage, .DoCode, .PdcSOS, .PtcOnceOnly, .PtnOpnKey, .PtnReqQty, .PtcGiven, .PtcGivenBy, .UserCode,
-                                         .PtcSchedulFrm, .MultiHospitalCode, .PtcDoubleVerified, .PtcDoubleVerifiedUser, .IsTestDose, .TestDoseRemark,
-                                         .GivenRemarks, .sOmit}).ExecuteNonQuery()
+                                         .PtcSchedulFrm, .MultiHospitalCode, .PtcDoubleVerified, .PtcDoubleVerifiedUser, .IsTestDose, Unquoted(.TestDoseRemark),
+                                         Unquoted(.GivenRemarks), .sOmit}).ExecuteNonQuery()
                         End With
                     Next
                     tr.Commit()
@@ -71,6 +71,11 @@ Namespace Cylaza.Mediware.CAS.Core
                     Return False
                 End Try
             End Using
+        End Function
+
+        ''' <summary>The page hands remarks with their quotes doubled, as SQL text; here they go as parameters.</summary>
+        Private Shared Function Unquoted(ByVal remark As String) As String
+            Return remark.Replace("''", "'")
         End Function
 
         ''' <summary>Sets the order's finish time to now: True when an order not yet stopped was stopped.</summary>
