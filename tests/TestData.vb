@@ -20,22 +20,20 @@ Public Module TestData
     End Function
 
     Public Sub Run(ByVal db As String, ByVal sql As String, ByVal ParamArray values() As Object)
-        Using cn As New SqliteConnection("Data Source=" & db), cmd As New SqliteCommand(sql, cn)
-            cn.Open()
-            For i As Integer = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
+        Execute(db, sql, values, Function(cmd) cmd.ExecuteNonQuery())
     End Sub
 
     Public Function Scalar(ByVal db As String, ByVal sql As String, ByVal ParamArray values() As Object) As Object
+        Return Execute(db, sql, values, Function(cmd) cmd.ExecuteScalar())
+    End Function
+
+    Private Function Execute(Of T)(ByVal db As String, ByVal sql As String, ByVal values() As Object, ByVal run As Func(Of SqliteCommand, T)) As T
         Using cn As New SqliteConnection("Data Source=" & db), cmd As New SqliteCommand(sql, cn)
             cn.Open()
             For i As Integer = 0 To values.Length - 1
                 cmd.Parameters.AddWithValue("@p" & i, values(i))
             Next
-            Return cmd.ExecuteScalar()
+            Return run(cmd)
         End Using
     End Function
 

@@ -2,6 +2,10 @@ Namespace Cylaza.Mediware.CAS.Core
 
     Public Class DrugBLL
 
+        ''' <summary>A saved dose g belongs to the drug order o that has its admission, serial numbers and item.</summary>
+        Private Const DoseOfOrder As String = "g.IpNo = o.IpNo AND g.PdcSlNo = o.PdcSlNo AND g.MultiDoseSlno = o.MultiDoseSlno " &
+                                              "AND g.ItCode = o.ItCode AND g.ExternalCode = o.ExternalCode "
+
         ''' <summary>
         ''' The admission's drug orders at the outlet. ALL: every order; PRESENT: those not stopped; COMPLETE: the stopped ones;
         ''' SOS, ONETIME, HIGHRISK: those not stopped that are SOS, once only, or need double verification.
@@ -17,8 +21,7 @@ Namespace Cylaza.Mediware.CAS.Core
                 "COUNT(g.GivenId) AS MarkCount, IFNULL(MAX(g.GivenTime), '') AS GivenTime, " &
                 "CASE WHEN COUNT(g.GivenId) > 0 THEN 'Y' ELSE 'N' END AS PTC_GIVEN, 'N' AS DblVerifChk, '' AS DblVerifUserCode " &
                 "FROM DrugOrder o JOIN Admission a ON a.IpNo = o.IpNo JOIN Patient p ON p.PatientNo = a.PatientNo " &
-                "LEFT JOIN DrugGiven g ON g.IpNo = o.IpNo AND g.PdcSlNo = o.PdcSlNo AND g.MultiDoseSlno = o.MultiDoseSlno " &
-                "AND g.ItCode = o.ItCode AND g.ExternalCode = o.ExternalCode " &
+                "LEFT JOIN DrugGiven g ON " & DoseOfOrder &
                 "WHERE o.OutletCode = @p0 AND o.IpNo = @p1 AND (@p2 = 'ALL' OR (@p2 = 'COMPLETE' AND o.FinishTime IS NOT NULL) " &
                 "OR (o.FinishTime IS NULL AND (@p2 = 'PRESENT' OR (@p2 = 'SOS' AND o.Sos = 'Y') " &
                 "OR (@p2 = 'ONETIME' AND o.OnceOnly = 'Y') OR (@p2 = 'HIGHRISK' AND o.DblVerifReq = 'Y')))) " &
@@ -39,8 +42,7 @@ Namespace Cylaza.Mediware.CAS.Core
                 "g.DoubleVerifiedUser AS DblVerifUserCode, IFNULL(o.StopTime, '') AS StopTime, " &
                 "CASE WHEN g.IsTestDose = 1 THEN 'True' ELSE 'False' END AS IsTestDose, g.TestDoseRemark AS TestRemark, g.Omit AS Omit, " &
                 "g.GivenRemarks AS GIVENREMARKS, CASE WHEN g.Omit = 'Y' THEN g.GivenTime ELSE '' END AS omittedTime " &
-                "FROM DrugGiven g JOIN DrugOrder o ON o.IpNo = g.IpNo AND o.PdcSlNo = g.PdcSlNo AND o.MultiDoseSlno = g.MultiDoseSlno " &
-                "AND o.ItCode = g.ItCode AND o.ExternalCode = g.ExternalCode " &
+                "FROM DrugGiven g JOIN DrugOrder o ON " & DoseOfOrder &
                 "WHERE o.OutletCode = @p0 AND g.IpNo = @p1 AND g.PdcSlNo = @p3 AND g.ScheduledTime = @p4 AND g.MultiDoseSlno = @p5 " &
                 "AND CASE WHEN @p6 = 'Y' THEN g.ExternalCode = CAST(@p2 AS INTEGER) ELSE g.ItCode = @p2 END ORDER BY g.GivenTime",
                 outletCode, ipNo, itCode, pdcSlNo, ptdDate, multiDoseSlno, externalYN)

@@ -9,14 +9,15 @@ Namespace Cylaza.Mediware.CAS.Core
             dt.Columns.Add("YearAge", GetType(Integer))
             dt.Columns.Add("MonthAge", GetType(Integer))
             dt.Columns.Add("DayAge", GetType(Integer))
+            Dim today As Date = Date.Today
             For Each row As DataRow In dt.Rows
                 If Not IsDBNull(row("BirthDate")) Then
                     Dim born As Date = Date.ParseExact(row("BirthDate"), "yyyy-MM-dd", CultureInfo.InvariantCulture)
-                    Dim months As Integer = (Date.Today.Year - born.Year) * 12 + Date.Today.Month - born.Month
-                    If Date.Today.Day < born.Day Then months -= 1
+                    Dim months As Integer = (today.Year - born.Year) * 12 + today.Month - born.Month
+                    If today.Day < born.Day Then months -= 1
                     row("YearAge") = months \ 12
                     row("MonthAge") = months Mod 12
-                    row("DayAge") = (Date.Today - born.AddMonths(months)).Days
+                    row("DayAge") = (today - born.AddMonths(months)).Days
                 End If
             Next
             Return dt
