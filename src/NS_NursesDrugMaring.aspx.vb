@@ -160,7 +160,7 @@ Public Class NS_NursesDrugMaring
             rptr_DrugMarking.DataBind()
 
         End If
-        If _ndtPatDrugGiven.Rows.Count > 0 Then
+        If rptr_DrugMarking.Items.Count > 0 Then
 
             divMedicationCount.Visible = True
         Else
@@ -349,6 +349,7 @@ Public Class NS_NursesDrugMaring
                 Return True
             End If
         Catch ex As Exception
+            _genFun.RunScript(Me, "ShowError('Error','Error While Saving')", False)
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             Return False
         End Try
@@ -408,7 +409,7 @@ Public Class NS_NursesDrugMaring
                             hdnFinMultiDoseSlNo.Value = _MultiDoseSlNo
                             hdnFinExternalItCode.Value = _ExternalMed
                             hdnActionState.Value = "StopMed"
-                            _genFun.RunScript(Me, "UserMsgBox('Do you want to stop the Medicine " + _NameDisp + "')", False)
+                            _genFun.RunScript(Me, "UserMsgBox('Do you want to stop the Medicine " + HttpUtility.JavaScriptStringEncode(_NameDisp) + "')", False)
                             Exit Sub
                         End If
                     Next
@@ -532,7 +533,7 @@ Public Class NS_NursesDrugMaring
                     ElseIf (Not String.IsNullOrEmpty(_StopTime)) AndAlso (_MarkTime > _StartTime) Then
                         _genFun.RunScript(Me, "ShowError('Warning','Mark Date Cannot be More than Completed Date')", False)
                         Exit Sub
-                    ElseIf _DblVerifReq = "Y" And Not _DblVerifChked = "Y" Then
+                    ElseIf _DblVerifReq = "Y" And Not (_DblVerifChked = "Y" And _DblVerifUserCode <> "" And _DblVerifUserCode = Session("DblVerifiedUser")) Then
                         _genFun.RunScript(Me, "ShowError('Warning','Cannot Mark, Double Verification Required')", False)
                         Exit Sub
                     End If
@@ -732,6 +733,7 @@ Public Class NS_NursesDrugMaring
                     If oDrugBll.ChkUserPermission(oUsrProfileDto.UserCode) Then
                         dtrow("UserCode") = oUsrProfileDto.UserCode
                         dtrow("Auth") = "Y"
+                        HttpContext.Current.Session("DblVerifiedUser") = oUsrProfileDto.UserCode
                         dtrow("ErrMsg") = ""
                     Else
                         dtrow("UserCode") = ""
@@ -789,10 +791,13 @@ Public Class NS_NursesDrugMaring
 
             If objBll.StopDrugGiven(_exIpCode, _pdcDoCode, _ItCode, _MultiDoseSlNo, If(_ExternalMed > 0, "Y", "N"), "", "", 0) = True Then
                 FillRptrDrugMarking("PRESENT")
-                rdBtn_ListAll.Checked = True
+                For Each _filter As RadioButton In {rdBtn_ListAll, rdBtn_OneTime, rdBtn_SOS, rdBtn_Completed, rdBtn_highRisk}
+                    _filter.Checked = False
+                Next
+                rdBtn_Present.Checked = True
                 ShowMessage("Drug Stopped", True)
                 FillRptrDrugMarking("PRESENT")
-                rdBtn_ListAll.Checked = True
+                rdBtn_Present.Checked = True
 
             End If
         End If

@@ -68,7 +68,7 @@ Public Class Browser
 
     ''' <summary>The name prefix of the drug row of that medicine, such as rptr_DrugMarking$ctl01$.</summary>
     Public Function Row(ByVal medicine As String) As String
-        Return Regex.Match(Html, "name=""(rptr_DrugMarking\$ctl\d+\$)hdnItemItemName""[^>]*value=""" & Regex.Escape(medicine) & """").Groups(1).Value
+        Return Regex.Match(Html, "name=""(rptr_DrugMarking\$ctl\d+\$)hdnItemItemName""[^>]*value=""" & Regex.Escape(WebUtility.HtmlEncode(medicine)) & """").Groups(1).Value
     End Function
 
     ''' <summary>The values of the fields named prefix...$field, in the page's order.</summary>
