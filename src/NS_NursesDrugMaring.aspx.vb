@@ -123,7 +123,7 @@ Public Class NS_NursesDrugMaring
         Dim objBll As New DrugBLL
         Dim dt As New DataTable
         Dim _ndtPatDrugGiven As DataTable
-        Dim _dsnew As New DataTable
+        Dim _dtGiven As New DataTable
         _ndtPatDrugGiven = New DataTable
         Dim objGenFun As New GenFunction
         dt = objBll.GetPatDrugGivenDoctorSingleEntry(Session("OutletCode").ToString().Trim, Request("IpNo"), _Filter)
@@ -186,7 +186,7 @@ Public Class NS_NursesDrugMaring
             _ExternalMed = Val(CType(rptr_DrugMarking.Items(i).FindControl("hdnExternalItemMedicineCode"), HtmlInputHidden).Value)
             _PatDrgCode = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemPatDrgCode"), HtmlInputHidden).Value
             _MultiDoseSlno = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemMultiDoseSlno"), HtmlInputHidden).Value
-            Dim _ItCtnmSlno As String = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemReqQty"), HtmlInputHidden).Value
+            Dim _ReqQty As String = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemReqQty"), HtmlInputHidden).Value
 
             _GivenTime = CType(rptr_DrugMarking.Items(i).FindControl("hdnGivenDateTime"), HtmlInputHidden).Value
             _pdcDoCode = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemDoCode"), HtmlInputHidden).Value
@@ -200,11 +200,11 @@ Public Class NS_NursesDrugMaring
             _DblVerifUserCode = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemDblVerifiedUser"), HtmlInputHidden).Value
             _StopTime = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemStopTime"), HtmlInputHidden).Value
             _FinMedDate = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemFinDate"), HtmlInputHidden).Value
-            Dim _PtdDatevar As DateTimeFormatInfo = CultureInfo.CreateSpecificCulture("en-GB").DateTimeFormat
-            Dim _ActualDate As Date = Convert.ToDateTime(_PtdDate, _PtdDatevar)
+            Dim _PtdDateFormat As DateTimeFormatInfo = CultureInfo.CreateSpecificCulture("en-GB").DateTimeFormat
+            Dim _ActualDate As Date = Convert.ToDateTime(_PtdDate, _PtdDateFormat)
             Dim _MedCategory As String = CType(rptr_DrugMarking.Items(i).FindControl("hdnMedcategory"), HtmlInputHidden).Value
-            _dsnew = objBll.GetPatDrugGivenNurseSingleEntry(Session("OutletCode").ToString().Trim, Request("IpNo"), _ItCode, _PatDrgCode, _ActualDate, _MultiDoseSlno, If(_ExternalMed > 0, "Y", "N"))
-            _rptrMedMarking.DataSource = _dsnew
+            _dtGiven = objBll.GetPatDrugGivenNurseSingleEntry(Session("OutletCode").ToString().Trim, Request("IpNo"), _ItCode, _PatDrgCode, _ActualDate, _MultiDoseSlno, If(_ExternalMed > 0, "Y", "N"))
+            _rptrMedMarking.DataSource = _dtGiven
             _rptrMedMarking.DataBind()
             With _rptrMedMarking.Controls(_rptrMedMarking.Controls.Count - 1).Controls(0)
                 CType(.FindControl("hdnItemName"), HtmlInputHidden).Value = _ItName
@@ -212,7 +212,7 @@ Public Class NS_NursesDrugMaring
                 CType(.FindControl("hdnExternalMedicineCode"), HtmlInputHidden).Value = _ExternalMed
                 CType(.FindControl("hdnPatDrgSlNo"), HtmlInputHidden).Value = _PatDrgCode
                 CType(.FindControl("hdnMultiDoseSlno"), HtmlInputHidden).Value = _MultiDoseSlno
-                CType(.FindControl("hdnQtyToGive"), HtmlInputHidden).Value = _ItCtnmSlno
+                CType(.FindControl("hdnQtyToGive"), HtmlInputHidden).Value = _ReqQty
 
 
                 CType(.FindControl("hdnDoCode"), HtmlInputHidden).Value = _pdcDoCode
@@ -258,18 +258,18 @@ Public Class NS_NursesDrugMaring
     Private Function Save() As Boolean
 
         Try
-            Dim objBLL As New DrugBLL(), _GivenTime, _DblVerifReq, _DblVerifChked, _DblVerifUserCode, _PdcSOS, _ItCode, _exIpCode, _DoCode, _PdnDosage, _PdcDosage, _OnceOnly, _PtdOpnKey, _PtdDate, _PdcSlNo, _PdcDrSlNo, _MultiDoseSlNo As String, _ExternalMed As Long, _emdItemdose As PatDrugGivenDto
+            Dim objBLL As New DrugBLL(), _GivenTime, _DblVerifReq, _DblVerifChked, _DblVerifUserCode, _PdcSOS, _ItCode, _IpNo, _DoCode, _PdnDosage, _PdcDosage, _OnceOnly, _PtdOpnKey, _PtdDate, _PdcSlNo, _PdcDrSlNo, _MultiDoseSlNo As String, _ExternalMed As Long, _GivenDose As PatDrugGivenDto
             Dim _rptrMed As New Repeater
 
             Dim _PtDrugGivenList As New List(Of PatDrugGivenDto)
             For i As Integer = 0 To rptr_DrugMarking.Items.Count - 1
 
                 _rptrMed = CType(rptr_DrugMarking.Items(i).FindControl("rptr_MedMarking"), Repeater)
-                _exIpCode = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemIpNo"), HtmlInputHidden).Value
+                _IpNo = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemIpNo"), HtmlInputHidden).Value
                 _ItCode = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemItemCode"), HtmlInputHidden).Value
                 _ExternalMed = Val(CType(rptr_DrugMarking.Items(i).FindControl("hdnExternalItemMedicineCode"), HtmlInputHidden).Value)
                 _PdcSlNo = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemPatDrgCode"), HtmlInputHidden).Value
-                Dim _ItCtnQty As String = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemReqQty"), HtmlInputHidden).Value
+                Dim _ReqQty As String = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemReqQty"), HtmlInputHidden).Value
                 _DoCode = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemDoCode"), HtmlInputHidden).Value
                 _PdnDosage = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemDosage"), HtmlInputHidden).Value
                 _PdcDosage = CType(rptr_DrugMarking.Items(i).FindControl("hdnItemPDCDosage"), HtmlInputHidden).Value
@@ -288,52 +288,52 @@ Public Class NS_NursesDrugMaring
                         _DblVerifChked = CType(_rptrMed.Items(j).FindControl("hdnItemDblVerified"), HtmlInputHidden).Value
                         _DblVerifUserCode = CType(_rptrMed.Items(j).FindControl("hdnItemDblVerifiedUser"), HtmlInputHidden).Value
 
-                        _emdItemdose = New PatDrugGivenDto()
+                        _GivenDose = New PatDrugGivenDto()
                         Dim _ExDF As DateTimeFormatInfo = CultureInfo.CreateSpecificCulture("en-GB").DateTimeFormat
-                        _emdItemdose.sOmit = CType(_rptrMed.Items(j).FindControl("hdnOmit"), HtmlInputHidden).Value
-                        _genFun.ConvertToDate(_GivenTime, _emdItemdose.PtdGivTime, "dd/MM/yyyy hh:mm:ss tt")
-                        _emdItemdose.IpNo = _exIpCode
-                        _emdItemdose.PdcSlNo = _PdcSlNo
-                        _genFun.ConvertToDate(_PtdDate, _emdItemdose.PtdDate, "dd/MM/yyyy hh:mm:ss tt")
+                        _GivenDose.sOmit = CType(_rptrMed.Items(j).FindControl("hdnOmit"), HtmlInputHidden).Value
+                        _genFun.ConvertToDate(_GivenTime, _GivenDose.PtdGivTime, "dd/MM/yyyy hh:mm:ss tt")
+                        _GivenDose.IpNo = _IpNo
+                        _GivenDose.PdcSlNo = _PdcSlNo
+                        _genFun.ConvertToDate(_PtdDate, _GivenDose.PtdDate, "dd/MM/yyyy hh:mm:ss tt")
 
-                        _emdItemdose.PdnDosage = _PdnDosage
-                        _emdItemdose.PdcDosage = _PdcDosage
+                        _GivenDose.PdnDosage = _PdnDosage
+                        _GivenDose.PdcDosage = _PdcDosage
 
                         If _ExternalMed > 0 Then
-                            _emdItemdose.ItCode = ""
-                            _emdItemdose.ExternalMedicineCode = _ExternalMed
+                            _GivenDose.ItCode = ""
+                            _GivenDose.ExternalMedicineCode = _ExternalMed
                         Else
-                            _emdItemdose.ItCode = _ItCode
-                            _emdItemdose.ExternalMedicineCode = _ExternalMed
+                            _GivenDose.ItCode = _ItCode
+                            _GivenDose.ExternalMedicineCode = _ExternalMed
                         End If
-                        _emdItemdose.PtcGiven = "N"
-                        _emdItemdose.PtcGivenBy = Session("UserName")
-                        _emdItemdose.UserCode = Session("UserCode")
-                        _emdItemdose.DoCode = _DoCode
-                        _emdItemdose.PdcSOS = _PdcSOS
-                        _emdItemdose.PtcOnceOnly = _OnceOnly
-                        _emdItemdose.PtnOpnKey = _PtdOpnKey
+                        _GivenDose.PtcGiven = "N"
+                        _GivenDose.PtcGivenBy = Session("UserName")
+                        _GivenDose.UserCode = Session("UserCode")
+                        _GivenDose.DoCode = _DoCode
+                        _GivenDose.PdcSOS = _PdcSOS
+                        _GivenDose.PtcOnceOnly = _OnceOnly
+                        _GivenDose.PtnOpnKey = _PtdOpnKey
 
-                        _emdItemdose.PtcDoubleVerified = _DblVerifChked
-                        _emdItemdose.PtcDoubleVerifiedUser = _DblVerifUserCode
-                        _emdItemdose.PtnReqQty = Val(_ItCtnQty)
-                        _emdItemdose.PtcSchedulFrm = "N"
-                        _emdItemdose.PdcDrSlno = _PdcDrSlNo
-                        _emdItemdose.MultiDoseSlno = _MultiDoseSlNo
-                        _emdItemdose.MultiHospitalCode = Session("HoCode")
+                        _GivenDose.PtcDoubleVerified = _DblVerifChked
+                        _GivenDose.PtcDoubleVerifiedUser = _DblVerifUserCode
+                        _GivenDose.PtnReqQty = Val(_ReqQty)
+                        _GivenDose.PtcSchedulFrm = "N"
+                        _GivenDose.PdcDrSlno = _PdcDrSlNo
+                        _GivenDose.MultiDoseSlno = _MultiDoseSlNo
+                        _GivenDose.MultiHospitalCode = Session("HoCode")
 
                         If CType(_rptrMed.Items(j).FindControl("hdnIstestdose"), HtmlInputHidden).Value = "True" Then
-                            _emdItemdose.IsTestDose = True
-                            _emdItemdose.TestDoseRemark = CType(_rptrMed.Items(j).FindControl("hdnTestRemark"), HtmlInputHidden).Value.Replace("'", "''")
-                            _emdItemdose.GivenRemarks = ""
+                            _GivenDose.IsTestDose = True
+                            _GivenDose.TestDoseRemark = CType(_rptrMed.Items(j).FindControl("hdnTestRemark"), HtmlInputHidden).Value.Replace("'", "''")
+                            _GivenDose.GivenRemarks = ""
                         Else
-                            _emdItemdose.IsTestDose = False
-                            _emdItemdose.TestDoseRemark = ""
-                            _emdItemdose.GivenRemarks = CType(_rptrMed.Items(j).FindControl("hdnGivenRemarks"), HtmlInputHidden).Value.Replace("'", "''")
+                            _GivenDose.IsTestDose = False
+                            _GivenDose.TestDoseRemark = ""
+                            _GivenDose.GivenRemarks = CType(_rptrMed.Items(j).FindControl("hdnGivenRemarks"), HtmlInputHidden).Value.Replace("'", "''")
                         End If
 
 
-                        _PtDrugGivenList.Add(_emdItemdose)
+                        _PtDrugGivenList.Add(_GivenDose)
                     End If
                 Next
 
@@ -391,21 +391,21 @@ Public Class NS_NursesDrugMaring
             Select Case _commandName
                 Case "StopMed"
                     Dim _RowCode As String = e.CommandArgument
-                    Dim _rowSlno, _exIpCode, _ItCode, _pdcDoCode, _NameDisp, _MultiDoseSlNo As String
+                    Dim _rowSlno, _IpNo, _ItCode, _PdcSlNo, _NameDisp, _MultiDoseSlNo As String
                     Dim _ExternalMed As Long
 
                     For iCount As Integer = 0 To rptr_DrugMarking.Items.Count - 1
                         _rowSlno = CType(rptr_DrugMarking.Items(iCount).FindControl("hdnRowSlno"), HtmlInputHidden).Value
                         If _rowSlno.Trim = _RowCode.Trim Then
-                            _exIpCode = CType(rptr_DrugMarking.Items(iCount).FindControl("hdnItemIpNo"), HtmlInputHidden).Value
+                            _IpNo = CType(rptr_DrugMarking.Items(iCount).FindControl("hdnItemIpNo"), HtmlInputHidden).Value
                             _ItCode = CType(rptr_DrugMarking.Items(iCount).FindControl("hdnItemItemCode"), HtmlInputHidden).Value
                             _ExternalMed = Val(CType(rptr_DrugMarking.Items(iCount).FindControl("hdnExternalItemMedicineCode"), HtmlInputHidden).Value)
-                            _pdcDoCode = CType(rptr_DrugMarking.Items(iCount).FindControl("hdnItemPatDrgCode"), HtmlInputHidden).Value
+                            _PdcSlNo = CType(rptr_DrugMarking.Items(iCount).FindControl("hdnItemPatDrgCode"), HtmlInputHidden).Value
                             _NameDisp = CType(rptr_DrugMarking.Items(iCount).FindControl("hdnItemItemName"), HtmlInputHidden).Value
                             _MultiDoseSlNo = CType(rptr_DrugMarking.Items(iCount).FindControl("hdnItemMultiDoseSlno"), HtmlInputHidden).Value
-                            hdnFinIpNo.Value = _exIpCode
+                            hdnFinIpNo.Value = _IpNo
                             hdnFinItCode.Value = _ItCode
-                            hdnFinPdcSlNo.Value = _pdcDoCode
+                            hdnFinPdcSlNo.Value = _PdcSlNo
                             hdnFinMultiDoseSlNo.Value = _MultiDoseSlNo
                             hdnFinExternalItCode.Value = _ExternalMed
                             hdnActionState.Value = "StopMed"
@@ -436,16 +436,16 @@ Public Class NS_NursesDrugMaring
 
         Try
             Dim objBLL As New DrugBLL
-            Dim _ExentundoTime As String = objBLL.CheckNursesTimeToMarkDrug(Session("HoCode"))
+            Dim _NursesTimeToMarkDrug As String = objBLL.CheckNursesTimeToMarkDrug(Session("HoCode"))
             Dim _rptrMarked As Repeater
-            Dim _dtrtest As DataTable
+            Dim _dtMarked As DataTable
 
             Dim _GivenTime, _GivenFlag, _DblVerifReq, _DblVerifChked, _DblVerifUserCode, _StopTime As String
-            Dim _StartTime As DateTime
+            Dim _StopDateTime As DateTime
             Dim _MarkTime As DateTime
             Dim _FinCurTime As DateTime = Date.Now
-            Dim _AlternateItemName, _AlternateItemCode, _SOs As String
-            Dim _MultiDoseSlno, _DoCode, _PdcDosage, _PdcSOS, _OnceOnly, _PtdOpnKey, _PtdDate, ItemCount As String
+            Dim _AlternateItemName, _AlternateItemCode, _PdcSlNo As String
+            Dim _MultiDoseSlno, _DoCode, _PdcDosage, _PdcSOS, _OnceOnly, _PtdOpnKey, _PtdDate, _QtyToGive As String
             Dim _AlternateExternalMedicineCode As Long
             Dim _IsTestDose As Boolean
             Dim _TestDoseRemark As String = ""
@@ -455,32 +455,32 @@ Public Class NS_NursesDrugMaring
             _rptrMarked = New Repeater
 
             _rptrMarked = CType(source, Repeater)
-            _dtrtest = New DataTable
+            _dtMarked = New DataTable
             Dim n As Integer = 0
 
-            _dtrtest.Columns.Add("ITC_DESC")
-            _dtrtest.Columns.Add("IT_CODE")
-            _dtrtest.Columns.Add("EMN_CODE")
-            _dtrtest.Columns.Add("PDC_SLNO")
-            _dtrtest.Columns.Add("PDN_MultiDoseSlno")
-            _dtrtest.Columns.Add("GivenTime")
-            _dtrtest.Columns.Add("PTC_GIVEN")
-            _dtrtest.Columns.Add("DoCode")
-            _dtrtest.Columns.Add("PDN_DOSAGE")
-            _dtrtest.Columns.Add("PDC_SOS")
-            _dtrtest.Columns.Add("PTC_ONCEONLY")
-            _dtrtest.Columns.Add("OpnKey")
-            _dtrtest.Columns.Add("PTD_DATE")
-            _dtrtest.Columns.Add("PtReqQty")
-            _dtrtest.Columns.Add("DblVerifReqed")
-            _dtrtest.Columns.Add("DblVerifChk")
-            _dtrtest.Columns.Add("DblVerifUserCode")
-            _dtrtest.Columns.Add("StopTime")
-            _dtrtest.Columns.Add("IsTestDose")
-            _dtrtest.Columns.Add("TestRemark")
-            _dtrtest.Columns.Add("Omit")
-            _dtrtest.Columns.Add("GIVENREMARKS")
-            _dtrtest.Columns.Add("OmittedTime")
+            _dtMarked.Columns.Add("ITC_DESC")
+            _dtMarked.Columns.Add("IT_CODE")
+            _dtMarked.Columns.Add("EMN_CODE")
+            _dtMarked.Columns.Add("PDC_SLNO")
+            _dtMarked.Columns.Add("PDN_MultiDoseSlno")
+            _dtMarked.Columns.Add("GivenTime")
+            _dtMarked.Columns.Add("PTC_GIVEN")
+            _dtMarked.Columns.Add("DoCode")
+            _dtMarked.Columns.Add("PDN_DOSAGE")
+            _dtMarked.Columns.Add("PDC_SOS")
+            _dtMarked.Columns.Add("PTC_ONCEONLY")
+            _dtMarked.Columns.Add("OpnKey")
+            _dtMarked.Columns.Add("PTD_DATE")
+            _dtMarked.Columns.Add("PtReqQty")
+            _dtMarked.Columns.Add("DblVerifReqed")
+            _dtMarked.Columns.Add("DblVerifChk")
+            _dtMarked.Columns.Add("DblVerifUserCode")
+            _dtMarked.Columns.Add("StopTime")
+            _dtMarked.Columns.Add("IsTestDose")
+            _dtMarked.Columns.Add("TestRemark")
+            _dtMarked.Columns.Add("Omit")
+            _dtMarked.Columns.Add("GIVENREMARKS")
+            _dtMarked.Columns.Add("OmittedTime")
             Select Case e.CommandName
                 Case "MarkRow"
                     With _rptrMarked.Controls(_rptrMarked.Controls.Count - 1).Controls(0)
@@ -488,14 +488,14 @@ Public Class NS_NursesDrugMaring
                             _genFun.RunScript(Me, "ShowError('Warning','Enter Date Time')", False)
                             Exit Sub
                         End If
-                        ItemCount = CType(.FindControl("hdnQtyToGive"), HtmlInputHidden).Value
+                        _QtyToGive = CType(.FindControl("hdnQtyToGive"), HtmlInputHidden).Value
                         _GivenTime = CType(.FindControl("txtMedMarkDateTime"), HtmlInputText).Value
                         Dim _GivenDF As DateTimeFormatInfo = CultureInfo.CreateSpecificCulture("en-GB").DateTimeFormat
                         _MarkTime = Convert.ToDateTime(_GivenTime, _GivenDF)
                         _AlternateItemName = CType(.FindControl("hdnItemName"), HtmlInputHidden).Value
                         _AlternateItemCode = CType(.FindControl("hdnItemCode"), HtmlInputHidden).Value
                         _AlternateExternalMedicineCode = Val(CType(.FindControl("hdnExternalMedicineCode"), HtmlInputHidden).Value)
-                        _SOs = CType(.FindControl("hdnPatDrgSlNo"), HtmlInputHidden).Value
+                        _PdcSlNo = CType(.FindControl("hdnPatDrgSlNo"), HtmlInputHidden).Value
                         _MultiDoseSlno = CType(.FindControl("hdnMultiDoseSlno"), HtmlInputHidden).Value
                         _GivenFlag = CType(.FindControl("hdnGiven"), HtmlInputHidden).Value
                         _DoCode = CType(.FindControl("hdnDoCode"), HtmlInputHidden).Value
@@ -508,7 +508,7 @@ Public Class NS_NursesDrugMaring
                         _StopTime = CType(.FindControl("hdnStopTime"), HtmlInputHidden).Value
 
                         If Not String.IsNullOrEmpty(_StopTime) Then
-                            _StartTime = Convert.ToDateTime(_StopTime, _GivenDF)
+                            _StopDateTime = Convert.ToDateTime(_StopTime, _GivenDF)
                         End If
                         _DblVerifReq = CType(.FindControl("hdnDblVerifReq"), HtmlInputHidden).Value
                         _DblVerifChked = CType(.FindControl("hdnDblVerifiedChecker"), HtmlInputHidden).Value
@@ -530,7 +530,7 @@ Public Class NS_NursesDrugMaring
                     ElseIf _MarkTime <= _SchTime Then
                         _genFun.RunScript(Me, "ShowError('Warning','Mark Date Cannot Be Less Than or Equal to Scheduled Date')", False)
                         Exit Sub
-                    ElseIf (Not String.IsNullOrEmpty(_StopTime)) AndAlso (_MarkTime > _StartTime) Then
+                    ElseIf (Not String.IsNullOrEmpty(_StopTime)) AndAlso (_MarkTime > _StopDateTime) Then
                         _genFun.RunScript(Me, "ShowError('Warning','Mark Date Cannot be More than Completed Date')", False)
                         Exit Sub
                     ElseIf _DblVerifReq = "Y" And Not (_DblVerifChked = "Y" And _DblVerifUserCode <> "" And _DblVerifUserCode = Session("DblVerifiedUser")) Then
@@ -540,7 +540,7 @@ Public Class NS_NursesDrugMaring
                     For j As Integer = 0 To _rptrMarked.Items.Count - 1
 
                         Dim _dtrnew As DataRow
-                        _dtrnew = _dtrtest.NewRow()
+                        _dtrnew = _dtMarked.NewRow()
                         _dtrnew("ITC_DESC") = CType(_rptrMarked.Items(j).FindControl("hdnItemItemName"), HtmlInputHidden).Value
                         _dtrnew("IT_CODE") = CType(_rptrMarked.Items(j).FindControl("hdnItemItemCode"), HtmlInputHidden).Value
                         _dtrnew("EMN_CODE") = CType(_rptrMarked.Items(j).FindControl("hdnExternalItemMedicineCode"), HtmlInputHidden).Value
@@ -566,7 +566,7 @@ Public Class NS_NursesDrugMaring
                         _dtrnew("GivenRemarks") = CType(_rptrMarked.Items(j).FindControl("hdnGivenRemarks"), HtmlInputHidden).Value
                         _dtrnew("OmittedTime") = CType(_rptrMarked.Items(j).FindControl("hdnOmittedTime"), HtmlInputHidden).Value
 
-                        _dtrtest.Rows.Add(_dtrnew)
+                        _dtMarked.Rows.Add(_dtrnew)
                         Dim _dateFormatinfo As DateTimeFormatInfo = CultureInfo.CreateSpecificCulture("en-GB").DateTimeFormat
                         If CType(_rptrMarked.Items(j).FindControl("hdnGivenDateTime"), HtmlInputHidden).Value.Trim <> "" Then
                             If _MarkTime = Convert.ToDateTime(CType(_rptrMarked.Items(j).FindControl("hdnGivenDateTime"), HtmlInputHidden).Value, _dateFormatinfo) Then
@@ -578,11 +578,11 @@ Public Class NS_NursesDrugMaring
 
                     Next
                     Dim _dtrnew2 As DataRow
-                    _dtrnew2 = _dtrtest.NewRow()
+                    _dtrnew2 = _dtMarked.NewRow()
                     _dtrnew2("ITC_DESC") = _AlternateItemName
                     _dtrnew2("IT_CODE") = _AlternateItemCode
                     _dtrnew2("EMN_CODE") = _AlternateExternalMedicineCode
-                    _dtrnew2("PDC_SLNO") = _SOs
+                    _dtrnew2("PDC_SLNO") = _PdcSlNo
                     _dtrnew2("PDN_MultiDoseSlno") = _MultiDoseSlno
                     _dtrnew2("GivenTime") = _GivenTime
                     _dtrnew2("PTC_GIVEN") = _GivenFlag
@@ -592,7 +592,7 @@ Public Class NS_NursesDrugMaring
                     _dtrnew2("PTC_ONCEONLY") = _OnceOnly
                     _dtrnew2("OpnKey") = _PtdOpnKey
                     _dtrnew2("PTD_DATE") = _PtdDate
-                    _dtrnew2("PtReqQty") = ItemCount
+                    _dtrnew2("PtReqQty") = _QtyToGive
                     _dtrnew2("DblVerifReqed") = _DblVerifReq
                     _dtrnew2("DblVerifChk") = _DblVerifChked
                     _dtrnew2("DblVerifUserCode") = _DblVerifUserCode
@@ -602,17 +602,17 @@ Public Class NS_NursesDrugMaring
                     _dtrnew2("Omit") = _OmitMed
                     _dtrnew2("GivenRemarks") = _GivenRemark
                     _dtrnew2("OmittedTime") = _GivenTime
-                    _dtrtest.Rows.Add(_dtrnew2)
+                    _dtMarked.Rows.Add(_dtrnew2)
 
-                    _rptrMarked.DataSource = _dtrtest
+                    _rptrMarked.DataSource = _dtMarked
                     _rptrMarked.DataBind()
                     With _rptrMarked.Controls(_rptrMarked.Controls.Count - 1).Controls(0)
                         CType(.FindControl("hdnItemName"), HtmlInputHidden).Value = _AlternateItemName
-                        CType(.FindControl("hdnQtyToGive"), HtmlInputHidden).Value = ItemCount
+                        CType(.FindControl("hdnQtyToGive"), HtmlInputHidden).Value = _QtyToGive
                         CType(.FindControl("txtMedMarkDateTime"), HtmlInputText).Value = DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
                         CType(.FindControl("hdnItemCode"), HtmlInputHidden).Value = _AlternateItemCode
                         CType(.FindControl("hdnExternalMedicineCode"), HtmlInputHidden).Value = _AlternateExternalMedicineCode
-                        CType(.FindControl("hdnPatDrgSlNo"), HtmlInputHidden).Value = _SOs
+                        CType(.FindControl("hdnPatDrgSlNo"), HtmlInputHidden).Value = _PdcSlNo
                         CType(.FindControl("hdnMultiDoseSlno"), HtmlInputHidden).Value = _MultiDoseSlno
                         CType(.FindControl("hdnGiven"), HtmlInputHidden).Value = _GivenFlag
                         CType(.FindControl("hdnDosage"), HtmlInputHidden).Value = _PdcDosage
@@ -780,16 +780,16 @@ Public Class NS_NursesDrugMaring
     Protected Sub MsgButton_Click(sender As Object, e As EventArgs) Handles MsgButton.Click
         If hdnActionState.Value = "StopMed" Then
             Dim objBll As New DrugBLL
-            Dim _exIpCode, _ItCode, _pdcDoCode, _MultiDoseSlNo As String
+            Dim _IpNo, _ItCode, _PdcSlNo, _MultiDoseSlNo As String
             Dim _ExternalMed As Long
-            _exIpCode = hdnFinIpNo.Value
+            _IpNo = hdnFinIpNo.Value
             _ItCode = hdnFinItCode.Value
-            _pdcDoCode = hdnFinPdcSlNo.Value
+            _PdcSlNo = hdnFinPdcSlNo.Value
             _MultiDoseSlNo = hdnFinMultiDoseSlNo.Value
             _ExternalMed = Val(hdnFinExternalItCode.Value)
 
 
-            If objBll.StopDrugGiven(_exIpCode, _pdcDoCode, _ItCode, _MultiDoseSlNo, If(_ExternalMed > 0, "Y", "N"), "", "", 0) = True Then
+            If objBll.StopDrugGiven(_IpNo, _PdcSlNo, _ItCode, _MultiDoseSlNo, If(_ExternalMed > 0, "Y", "N"), "", "", 0) = True Then
                 FillRptrDrugMarking("PRESENT")
                 For Each _filter As RadioButton In {rdBtn_ListAll, rdBtn_OneTime, rdBtn_SOS, rdBtn_Completed, rdBtn_highRisk}
                     _filter.Checked = False
