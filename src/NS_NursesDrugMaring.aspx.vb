@@ -54,37 +54,23 @@ Public Class NS_NursesDrugMaring
         Try
             Dim objBLL As New InPatientBLL
             Dim dt As DataTable
-            dt = New DataTable
 
             If Request("IpNo") IsNot Nothing Then
                 dt = objBLL.GetInPatientInfo(Request.QueryString("IpNo").ToString())
                 divLbl_pId.InnerText = Request.QueryString("Pt_No").ToString()
                 divLbl_IpNo.InnerText = Request.QueryString("IpNo").ToString()
 
-                Dim objGen As New GenFunction()
-                divLbl_AdmitDate.InnerText = objGen.GetDateString(dt.Rows(0)("AdmitDate"), "dd/MM/yyyy hh:mm:ss tt")
+                divLbl_AdmitDate.InnerText = _genFun.GetDateString(dt.Rows(0)("AdmitDate"), "dd/MM/yyyy hh:mm:ss tt")
 
                 Dim sAge As String = "<span>"
                 sAge = sAge & dt.Rows(0)("Gender") + "/ "
                 If ((Not IsDBNull(dt.Rows(0)("YearAge")) AndAlso dt.Rows(0)("YearAge") > 0)) Then
-                    If (sAge <> "") Then
-                        sAge = sAge & ""
-
-                    End If
                     sAge = sAge & dt.Rows(0)("YearAge").ToString & "Y "
                 End If
                 If ((Not IsDBNull(dt.Rows(0)("MonthAge")) AndAlso dt.Rows(0)("MonthAge") > 0)) Then
-                    If (sAge <> "") Then
-                        sAge = sAge & ""
-
-                    End If
                     sAge = sAge & dt.Rows(0)("MonthAge").ToString & "M "
                 End If
                 If ((Not IsDBNull(dt.Rows(0)("DayAge")) AndAlso dt.Rows(0)("DayAge") > 0)) Then
-                    If (sAge <> "") Then
-                        sAge = sAge & ""
-
-                    End If
                     sAge = sAge & dt.Rows(0)("DayAge").ToString & "D"
                 End If
                 sAge = sAge & "</span>"
@@ -115,20 +101,16 @@ Public Class NS_NursesDrugMaring
                 div_patInfo.Style.Add("Display", "none")
             End If
         Catch ex As Exception
-            Dim objGen As New GenFunction
-            objGen.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
     Private Sub FillRptrDrugMarking(ByVal _Filter As String)
         Dim objBll As New DrugBLL
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Dim _ndtPatDrugGiven As DataTable
-        Dim _dtGiven As New DataTable
-        _ndtPatDrugGiven = New DataTable
-        Dim objGenFun As New GenFunction
+        Dim _dtGiven As DataTable
         dt = objBll.GetPatDrugGivenDoctorSingleEntry(Session("OutletCode").ToString().Trim, Request("IpNo"), _Filter)
         If _Filter <> "ALL" Then
-            Dim DistCodes = (From row In dt.AsEnumerable() Select row.Field(Of String)("IT_CODE")).Distinct()
             Dim _NonDupDT = dt.DefaultView.ToTable(True, "IT_CODE")
             _ndtPatDrugGiven = dt.Clone()
 
@@ -259,7 +241,7 @@ Public Class NS_NursesDrugMaring
 
         Try
             Dim objBLL As New DrugBLL(), _GivenTime, _DblVerifReq, _DblVerifChked, _DblVerifUserCode, _PdcSOS, _ItCode, _IpNo, _DoCode, _PdnDosage, _PdcDosage, _OnceOnly, _PtdOpnKey, _PtdDate, _PdcSlNo, _PdcDrSlNo, _MultiDoseSlNo As String, _ExternalMed As Long, _GivenDose As PatDrugGivenDto
-            Dim _rptrMed As New Repeater
+            Dim _rptrMed As Repeater
 
             Dim _PtDrugGivenList As New List(Of PatDrugGivenDto)
             For i As Integer = 0 To rptr_DrugMarking.Items.Count - 1
@@ -289,7 +271,6 @@ Public Class NS_NursesDrugMaring
                         _DblVerifUserCode = CType(_rptrMed.Items(j).FindControl("hdnItemDblVerifiedUser"), HtmlInputHidden).Value
 
                         _GivenDose = New PatDrugGivenDto()
-                        Dim _ExDF As DateTimeFormatInfo = CultureInfo.CreateSpecificCulture("en-GB").DateTimeFormat
                         _GivenDose.sOmit = CType(_rptrMed.Items(j).FindControl("hdnOmit"), HtmlInputHidden).Value
                         _genFun.ConvertToDate(_GivenTime, _GivenDose.PtdGivTime, "dd/MM/yyyy hh:mm:ss tt")
                         _GivenDose.IpNo = _IpNo
@@ -416,14 +397,13 @@ Public Class NS_NursesDrugMaring
             End Select
 
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
 
         End Try
     End Sub
     Protected Sub rptr_DrugMarking_ItemCreated(sender As Object, e As System.Web.UI.WebControls.RepeaterItemEventArgs) Handles rptr_DrugMarking.ItemCreated
 
-        Dim rptrMarked As New Repeater
+        Dim rptrMarked As Repeater
         rptrMarked = e.Item.FindControl("rptr_MedMarking")
         If rptrMarked IsNot Nothing Then
             AddHandler rptrMarked.ItemDataBound, AddressOf RptrMarked_ItemDataBound
@@ -452,11 +432,8 @@ Public Class NS_NursesDrugMaring
             Dim _OmitMed As String = ""
             Dim _GivenRemark As String = ""
             Dim _SchTime As DateTime
-            _rptrMarked = New Repeater
-
             _rptrMarked = CType(source, Repeater)
             _dtMarked = New DataTable
-            Dim n As Integer = 0
 
             _dtMarked.Columns.Add("ITC_DESC")
             _dtMarked.Columns.Add("IT_CODE")
@@ -708,7 +685,7 @@ Public Class NS_NursesDrugMaring
     <WebMethod()> _
     Public Shared Function GetDVUserAuth(ByVal UserName As String, ByVal Pwd As String) As String
         Dim objBll As New UserProfileBLL
-        Dim oUsrProfileDto As New UserProfileDto
+        Dim oUsrProfileDto As UserProfileDto
         Dim oDrugBll As New DrugBLL
         Dim _xml As String
 
