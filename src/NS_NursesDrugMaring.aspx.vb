@@ -773,8 +773,6 @@ Public Class NS_NursesDrugMaring
                 Next
                 rdBtn_Present.Checked = True
                 ShowMessage("Drug Stopped", True)
-                FillRptrDrugMarking("PRESENT")
-                rdBtn_Present.Checked = True
 
             End If
         End If
