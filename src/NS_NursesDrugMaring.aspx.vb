@@ -423,10 +423,10 @@ Public Class NS_NursesDrugMaring
             Dim _GivenTime, _GivenFlag, _DblVerifReq, _DblVerifChked, _DblVerifUserCode, _StopTime As String
             Dim _StopDateTime As DateTime
             Dim _MarkTime As DateTime
-            Dim _FinCurTime As DateTime = Date.Now
-            Dim _AlternateItemName, _AlternateItemCode, _PdcSlNo As String
+            Dim _CurTime As DateTime = Date.Now
+            Dim _ItName, _ItCode, _PdcSlNo As String
             Dim _MultiDoseSlno, _DoCode, _PdcDosage, _PdcSOS, _OnceOnly, _PtdOpnKey, _PtdDate, _QtyToGive As String
-            Dim _AlternateExternalMedicineCode As Long
+            Dim _ExternalMed As Long
             Dim _IsTestDose As Boolean
             Dim _TestDoseRemark As String = ""
             Dim _OmitMed As String = ""
@@ -469,9 +469,9 @@ Public Class NS_NursesDrugMaring
                         _GivenTime = CType(.FindControl("txtMedMarkDateTime"), HtmlInputText).Value
                         Dim _GivenDF As DateTimeFormatInfo = CultureInfo.CreateSpecificCulture("en-GB").DateTimeFormat
                         _MarkTime = Convert.ToDateTime(_GivenTime, _GivenDF)
-                        _AlternateItemName = CType(.FindControl("hdnItemName"), HtmlInputHidden).Value
-                        _AlternateItemCode = CType(.FindControl("hdnItemCode"), HtmlInputHidden).Value
-                        _AlternateExternalMedicineCode = Val(CType(.FindControl("hdnExternalMedicineCode"), HtmlInputHidden).Value)
+                        _ItName = CType(.FindControl("hdnItemName"), HtmlInputHidden).Value
+                        _ItCode = CType(.FindControl("hdnItemCode"), HtmlInputHidden).Value
+                        _ExternalMed = Val(CType(.FindControl("hdnExternalMedicineCode"), HtmlInputHidden).Value)
                         _PdcSlNo = CType(.FindControl("hdnPatDrgSlNo"), HtmlInputHidden).Value
                         _MultiDoseSlno = CType(.FindControl("hdnMultiDoseSlno"), HtmlInputHidden).Value
                         _GivenFlag = CType(.FindControl("hdnGiven"), HtmlInputHidden).Value
@@ -501,7 +501,7 @@ Public Class NS_NursesDrugMaring
                         _OmitMed = If(CType(.FindControl("chkOmit"), HtmlInputCheckBox).Checked, "Y", "N")
 
                     End With
-                    If _MarkTime > _FinCurTime Then
+                    If _MarkTime > _CurTime Then
                         _genFun.RunScript(Me, "ShowError('Warning','Mark Date Exceeds Current Date')", False)
                         Exit Sub
                     ElseIf _MarkTime <= _SchTime Then
@@ -556,9 +556,9 @@ Public Class NS_NursesDrugMaring
                     Next
                     Dim _dtrnew2 As DataRow
                     _dtrnew2 = _dtMarked.NewRow()
-                    _dtrnew2("ITC_DESC") = _AlternateItemName
-                    _dtrnew2("IT_CODE") = _AlternateItemCode
-                    _dtrnew2("EMN_CODE") = _AlternateExternalMedicineCode
+                    _dtrnew2("ITC_DESC") = _ItName
+                    _dtrnew2("IT_CODE") = _ItCode
+                    _dtrnew2("EMN_CODE") = _ExternalMed
                     _dtrnew2("PDC_SLNO") = _PdcSlNo
                     _dtrnew2("PDN_MultiDoseSlno") = _MultiDoseSlno
                     _dtrnew2("GivenTime") = _GivenTime
@@ -584,11 +584,11 @@ Public Class NS_NursesDrugMaring
                     _rptrMarked.DataSource = _dtMarked
                     _rptrMarked.DataBind()
                     With _rptrMarked.Controls(_rptrMarked.Controls.Count - 1).Controls(0)
-                        CType(.FindControl("hdnItemName"), HtmlInputHidden).Value = _AlternateItemName
+                        CType(.FindControl("hdnItemName"), HtmlInputHidden).Value = _ItName
                         CType(.FindControl("hdnQtyToGive"), HtmlInputHidden).Value = _QtyToGive
                         CType(.FindControl("txtMedMarkDateTime"), HtmlInputText).Value = DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
-                        CType(.FindControl("hdnItemCode"), HtmlInputHidden).Value = _AlternateItemCode
-                        CType(.FindControl("hdnExternalMedicineCode"), HtmlInputHidden).Value = _AlternateExternalMedicineCode
+                        CType(.FindControl("hdnItemCode"), HtmlInputHidden).Value = _ItCode
+                        CType(.FindControl("hdnExternalMedicineCode"), HtmlInputHidden).Value = _ExternalMed
                         CType(.FindControl("hdnPatDrgSlNo"), HtmlInputHidden).Value = _PdcSlNo
                         CType(.FindControl("hdnMultiDoseSlno"), HtmlInputHidden).Value = _MultiDoseSlno
                         CType(.FindControl("hdnGiven"), HtmlInputHidden).Value = _GivenFlag
