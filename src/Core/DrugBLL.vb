@@ -6,13 +6,16 @@ Namespace Cylaza.Mediware.CAS.Core
         Private Const DoseOfOrder As String = "g.IpNo = o.IpNo AND g.PdcSlNo = o.PdcSlNo AND g.MultiDoseSlno = o.MultiDoseSlno " &
                                               "AND g.ItCode = o.ItCode AND g.ExternalCode = o.ExternalCode "
 
+        ''' <summary>The order's item as the page names it: an external medicine by its external code, as text.</summary>
+        Private Const ItemCodeOfOrder As String = "CASE WHEN o.ExternalCode > 0 THEN CAST(o.ExternalCode AS TEXT) ELSE o.ItCode END AS IT_CODE, "
+
         ''' <summary>
         ''' The admission's drug orders at the outlet. ALL: every order; PRESENT: those not stopped; COMPLETE: the stopped ones;
         ''' SOS, ONETIME, HIGHRISK: those not stopped that are SOS, once only, or need double verification.
         ''' </summary>
         Public Function GetPatDrugGivenDoctorSingleEntry(ByVal outletCode As String, ByVal ipNo As String, ByVal filter As String) As DataTable
             Dim dt As DataTable = Query(
-                "SELECT o.IpNo AS IP_NO, CASE WHEN o.ExternalCode > 0 THEN CAST(o.ExternalCode AS TEXT) ELSE o.ItCode END AS IT_CODE, " &
+                "SELECT o.IpNo AS IP_NO, " & ItemCodeOfOrder &
                 "o.ItemName AS ITC_DESC, o.ExternalCode AS EMN_CODE, o.PdcSlNo AS PDC_SLNO, o.MultiDoseSlno AS PDN_MultiDoseSlno, " &
                 "o.PdcDrSlno AS PdcDrSlno, o.DoCode AS DoCode, o.Dosage AS PDC_DOSAGE, o.Dose AS PDN_DOSAGE, o.Sos AS PDC_SOS, " &
                 "o.OnceOnly AS PTC_ONCEONLY, o.DblVerifReq AS DblVerifReqed, o.OpnKey AS OpnKey, o.ReqQty AS PtReqQty, o.Category AS category, " &
@@ -35,7 +38,7 @@ Namespace Cylaza.Mediware.CAS.Core
         Public Function GetPatDrugGivenNurseSingleEntry(ByVal outletCode As String, ByVal ipNo As String, ByVal itCode As String, ByVal pdcSlNo As String,
                                                         ByVal ptdDate As Date, ByVal multiDoseSlno As String, ByVal externalYN As String) As DataTable
             Dim dt As DataTable = Query(
-                "SELECT o.ItemName AS ITC_DESC, CASE WHEN o.ExternalCode > 0 THEN CAST(o.ExternalCode AS TEXT) ELSE o.ItCode END AS IT_CODE, " &
+                "SELECT o.ItemName AS ITC_DESC, " & ItemCodeOfOrder &
                 "g.ExternalCode AS EMN_CODE, g.PdcSlNo AS PDC_SLNO, g.MultiDoseSlno AS PDN_MultiDoseSlno, g.GivenTime AS GivenTime, 'Y' AS PTC_GIVEN, " &
                 "g.DoCode AS DoCode, g.PdnDosage AS PDN_DOSAGE, g.Sos AS PDC_SOS, g.OnceOnly AS PTC_ONCEONLY, g.OpnKey AS OpnKey, " &
                 "g.ScheduledTime AS PTD_DATE, g.ReqQty AS PtReqQty, o.DblVerifReq AS DblVerifReqed, g.DoubleVerified AS DblVerifChk, " &
